@@ -1,0 +1,27 @@
+' Stand-in for the string helpers of the maker's TSSIFL library, which no registry serves: only
+' the members that the program calls.
+Namespace TSSIFL.Utility
+
+    Public Module General
+        ''' <summary>
+        ''' True when value is one of values.
+        ''' </summary>
+        Public Function InStrings(value As String, ParamArray values As String()) As Boolean
+            Return Array.IndexOf(values, value) >= 0
+        End Function
+    End Module
+
+End Namespace
+
+Namespace TSSIFL
+
+    Public Module Pattern
+        ''' <summary>
+        ''' VB's Like: True when source matches pattern.
+        ''' </summary>
+        Public Function LikeString(source As String, pattern As String) As Boolean
+            Return source Like pattern
+        End Function
+    End Module
+
+End Namespace
