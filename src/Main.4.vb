@@ -314,6 +314,22 @@ Drop2:
         Shell("explorer ""http://vendor.example/help.htm""", AppWinStyle.NormalFocus)
     End Sub
 
+    Private Sub Me_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+        If Not startPath Like "*Debug" Then On Error Resume Next
+        ' Mono raises no HelpRequested for F1, so the key raises it here; Handled keeps Windows
+        ' from raising it a second time.
+        If e.KeyCode = Keys.F1 Then e.Handled = True : Me.OnHelpRequested(New HelpEventArgs(MousePosition))
+    End Sub
+
+    Private Sub tlv_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles tlv.KeyDown
+        If Not startPath Like "*Debug" Then On Error Resume Next
+        ' Mono runs no shortcut of a closed context menu, so the list runs its menu's shortcuts
+        ' here. On Windows a shortcut is run before KeyDown and never reaches it.
+        For Each tsmi As ToolStripMenuItem In cms.Items.OfType(Of ToolStripMenuItem)()
+            If tsmi.ShortcutKeys = e.KeyData Then e.Handled = True : cms_ItemClicked(cms, New ToolStripItemClickedEventArgs(tsmi))
+        Next
+    End Sub
+
     Private Sub tbName_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles tbName.GotFocus
         If Not startPath Like "*Debug" Then On Error Resume Next
         Me.tbName.SelectAll()
