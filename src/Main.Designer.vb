@@ -1430,7 +1430,7 @@ Partial Class Main
         Me.KeyPreview = True
         Me.Margin = New System.Windows.Forms.Padding(4)
         Me.Name = "Main"
-        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.Manual
         Me.Text = "SytaVex Work Time Tracker"
         Me.cms.ResumeLayout(False)
         Me.ts.ResumeLayout(False)

@@ -128,7 +128,12 @@ Module Ui
     ''' Shows a new main form, as the program does, over a new folder of its own whose data\
     ''' holds the given month files (name yyyyMM, XML), with settings at their defaults.
     ''' </summary>
-    Public Function Open(ParamArray files As String()) As Main
+    Public Function Open(ParamArray days As String()) As Main
+        Prepare(days)
+        Return Show()
+    End Function
+
+    Public Sub Prepare(ParamArray days As String())
         For Each f In Application.OpenForms.OfType(Of Main).ToList()
             f.Close()
         Next
@@ -137,26 +142,96 @@ Module Ui
         usedDays = 0
         startPath = Path.Combine(Path.GetTempPath(), "wtt-" & Guid.NewGuid().ToString("N"))
         Directory.CreateDirectory(Path.Combine(startPath, "data"))
-        For i = 0 To files.Length - 1 Step 2
-            File.WriteAllText(DataFile(files(i)), files(i + 1))
+        For Each group In days.GroupBy(Function(d) d.Split("|"c)(0))
+            File.WriteAllText(DataFile(group.Key), "<EWTC_DATA>" & String.Concat(group.Select(Function(d) d.Split("|"c)(1))) & "</EWTC_DATA>")
         Next
+    End Sub
+
+    Public Function Show() As Main
         My.Forms.Main.Show()
         Pump(300)
         Return My.Forms.Main
+    End Function
+
+    ''' <summary>Calls an object's protected On... method, as a control does for its input.</summary>
+    Public Sub Raise(target As Object, method As String, e As EventArgs)
+        target.GetType().GetMethod(method, BindingFlags.NonPublic Or BindingFlags.Instance Or BindingFlags.Public, Nothing, {e.GetType()}, Nothing).Invoke(target, {e})
+        Pump()
+    End Sub
+
+    ''' <summary>Clicks a toolbar or menu item as the mouse does: its strip, or its drop-down's owner, raises the click.</summary>
+    Public Sub Click(item As ToolStripItem)
+        If item.OwnerItem Is Nothing Then
+            Raise(item.Owner, "OnItemClicked", New ToolStripItemClickedEventArgs(item))
+        Else
+            item.PerformClick()
+            Pump()
+        End If
+    End Sub
+
+    Private explorerLog As String
+
+    ''' <summary>
+    ''' Puts first on PATH an explorer that writes each address it is given to a log, and
+    ''' empties the log.
+    ''' </summary>
+    Public Sub RecordExplorer()
+        If explorerLog Is Nothing Then
+            Dim dir = Path.Combine(Path.GetTempPath(), "wtt-explorer-" & Guid.NewGuid().ToString("N"))
+            Directory.CreateDirectory(dir)
+            explorerLog = Path.Combine(dir, "log")
+            File.WriteAllText(Path.Combine(dir, "explorer"), "#!/bin/sh" & vbLf & "echo ""$1"" >> """ & explorerLog & """" & vbLf)
+            Diagnostics.Process.Start("chmod", "+x " & Path.Combine(dir, "explorer")).WaitForExit()
+            Environment.SetEnvironmentVariable("PATH", dir & ":" & Environment.GetEnvironmentVariable("PATH"))
+        End If
+        File.WriteAllText(explorerLog, "")
+    End Sub
+
+    ''' <summary>The addresses that explorer was given, once there are count of them (or after 10 s).</summary>
+    Public Function Opened(count As Integer) As String()
+        Dim until = Now.AddSeconds(10)
+        Dim lines As String()
+        Do
+            Pump(50)
+            lines = File.ReadAllLines(explorerLog)
+        Loop While lines.Length < count AndAlso Now < until
+        Return lines
     End Function
 
     Public Function DataFile(month As String) As String
         Return Path.Combine(startPath, "data", month & ".xml")
     End Function
 
-    ''' <summary>A month file with one day's works, each given as name, status, began, ended, paused, last-paused.</summary>
-    Public Function Works(day As Date, ParamArray w As String()) As String
-        Dim xml = "<EWTC_DATA><D" & day.Day & ">"
-        For i = 0 To w.Length - 1 Step 6
-            xml &= String.Format("<W{0} name=""{1}"" status=""{2}"" began=""{3}"" ended=""{4}"" paused=""{5}"" last-paused=""{6}"" />", i \ 6 + 1, w(i), w(i + 1), w(i + 2), w(i + 3), w(i + 4), w(i + 5))
+    ''' <summary>One day's works, numbered W1, W2 ..., for Open and Prepare.</summary>
+    Public Function Day(d As Date, ParamArray works As String()) As String
+        Dim xml = Month(d) & "|<D" & d.Day & ">"
+        For i = 0 To works.Length - 1
+            xml &= "<W" & (i + 1) & works(i)
         Next
-        Return xml & "</D" & day.Day & "></EWTC_DATA>"
+        Return xml & "</D" & d.Day & ">"
     End Function
+
+    ''' <summary>A work as the program stores it; ended and lastPaused are "-" while unset.</summary>
+    Public Function W(name As String, status As String, began As Date, Optional ended As String = "-", Optional paused As Long = 0, Optional lastPaused As String = "-") As String
+        Return String.Format(" name=""{0}"" status=""{1}"" began=""{2}"" ended=""{3}"" paused=""{4}"" last-paused=""{5}"" />", name, status, Stamp(began), ended, paused, lastPaused)
+    End Function
+
+    ''' <summary>The stored element of the work of that name on d's day.</summary>
+    Public Function Stored(d As Date, name As String) As Xml.XmlElement
+        Dim doc As New Xml.XmlDocument
+        doc.Load(DataFile(Month(d)))
+        Return CType(doc.SelectSingleNode("/EWTC_DATA/D" & d.Day & "/*[@name='" & name & "']"), Xml.XmlElement)
+    End Function
+
+    Public Function Names(m As Main) As String()
+        Return m.tlv.Items.Cast(Of ListViewItem).Select(Function(i) i.Text).ToArray()
+    End Function
+
+    ''' <summary>Starts the program as the application framework does: its Startup event.</summary>
+    Public Sub Start()
+        Dim app As Object = My.Application
+        GetType(Microsoft.VisualBasic.ApplicationServices.WindowsFormsApplicationBase).GetMethod("OnStartup", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(app, {New Microsoft.VisualBasic.ApplicationServices.StartupEventArgs(New ObjectModel.ReadOnlyCollection(Of String)(New List(Of String)))})
+    End Sub
 
     Public Function Stamp(d As Date) As String
         Return Format(d, "yyyy-MM-dd HH:mm:ss")
