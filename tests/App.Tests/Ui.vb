@@ -58,10 +58,6 @@ Module Ui
         Next
     End Sub
 
-    Public Function Unanswered() As Integer
-        Return answers.Count
-    End Function
-
     Private Function Field(obj As Object, name As String) As Object
         Dim t = obj.GetType()
         Do Until t Is Nothing
@@ -137,6 +133,7 @@ Module Ui
         For Each f In Application.OpenForms.OfType(Of Main).ToList()
             f.Close()
         Next
+        Answer()
         My.Settings.Reset()
         licenseType = String.Empty
         usedDays = 0
