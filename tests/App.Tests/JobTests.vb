@@ -205,13 +205,13 @@ Public Class JobTests
         Ui.Run(Sub()
                    Dim began = Now.AddMinutes(-5)
                    Dim old = Now.AddDays(-5)
-                   Dim m = Ui.Open(Ui.Day(began, Ui.W("Alpha", "S", began), Ui.W("Beta", "F", began, Ui.Stamp(Now))),
+                   Dim m = Ui.Open(Ui.Day(began, Ui.W("Alpha", "S", began), Ui.W("Beta", "F", began, Ui.Stamp(Now)), Ui.W("Gamma", "P", began, "-", 0, Ui.Stamp(Now))),
                                    Ui.Day(old, Ui.W("Old alpha", "F", old, Ui.Stamp(old))))
                    m.cbFinished.Checked = False
-                   Assert.Equal({"Alpha"}, Ui.Names(m))
+                   Assert.Equal({"Alpha", "Gamma"}, Ui.Names(m))
                    m.cbFinished.Checked = True
                    m.rbWeek.Checked = True
-                   Assert.Equal(3, m.tlv.Items.Count)
+                   Assert.Equal(4, m.tlv.Items.Count)
                    m.tbName.Text = "ALPHA"
                    m.cbPaused.Checked = False
                    Assert.Equal({"Old alpha", "Alpha"}, Ui.Names(m))

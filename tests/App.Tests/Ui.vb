@@ -10,20 +10,20 @@ Imports System.Threading
 ''' the program shows (MsgBox, InputBox, folder and colour dialogs, About) from a queue.
 ''' </summary>
 Module Ui
-    Private ReadOnly work As New BlockingCollection(Of Action)
+    Private work As BlockingCollection(Of Action)
     Private ReadOnly answers As New Queue(Of String)
     ''' <summary>The text of each dialog shown, in order.</summary>
     Public ReadOnly Seen As New List(Of String)
     Private uiThread As Thread
 
     Public Sub Run(body As Action)
-        SyncLock work
-            If uiThread Is Nothing Then
-                uiThread = New Thread(AddressOf Loop_) With {.IsBackground = True}
-                uiThread.SetApartmentState(ApartmentState.STA)
-                uiThread.Start()
-            End If
-        End SyncLock
+        If uiThread Is Nothing Then
+            work = New BlockingCollection(Of Action)
+            Dim queue = work
+            uiThread = New Thread(Sub() Loop_(queue)) With {.IsBackground = True}
+            uiThread.SetApartmentState(ApartmentState.STA)
+            uiThread.Start()
+        End If
         Dim failure As Exception = Nothing
         Using done As New ManualResetEventSlim
             work.Add(Sub()
@@ -35,21 +35,25 @@ Module Ui
                              done.Set()
                          End Try
                      End Sub)
-            If Not done.Wait(TimeSpan.FromMinutes(2)) Then Throw New TimeoutException("UI thread hung")
+            If Not done.Wait(TimeSpan.FromMinutes(1)) Then
+                ' The hung body keeps its thread, which answers no more dialogs; later tests get a new one.
+                uiThread = Nothing
+                Throw New TimeoutException("The UI thread hung")
+            End If
         End Using
         If failure IsNot Nothing Then Runtime.ExceptionServices.ExceptionDispatchInfo.Capture(failure).Throw()
     End Sub
 
-    Private Sub Loop_()
+    Private Sub Loop_(queue As BlockingCollection(Of Action))
         Dim answerer As New Windows.Forms.Timer With {.Interval = 50}
         AddHandler answerer.Tick, AddressOf AnswerDialogs
         answerer.Start()
-        For Each a In work.GetConsumingEnumerable()
+        For Each a In queue.GetConsumingEnumerable()
             a()
         Next
     End Sub
 
-    ''' <summary>Queues answers: a button's text, an InputBox's text (Nothing cancels), a folder or a colour name.</summary>
+    ''' <summary>Queues answers: a button's text, an InputBox's text ("?" cancels), a folder or a colour name.</summary>
     Public Sub Answer(ParamArray values As String())
         Seen.Clear()
         answers.Clear()
@@ -80,6 +84,7 @@ Module Ui
     End Function
 
     Private Sub AnswerDialogs(sender As Object, e As EventArgs)
+        If Thread.CurrentThread IsNot uiThread Then Return
         For Each f In Application.OpenForms.Cast(Of Form).ToList()
             If Not f.Visible OrElse Not f.Modal Then Continue For
             Dim a As String = If(answers.Count > 0, answers.Dequeue(), "?")
