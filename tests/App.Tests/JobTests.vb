@@ -1,5 +1,4 @@
 Imports System.IO
-Imports System.Net
 
 ''' <summary>One test a job of ../shared/JOBS.md, through the main form as the program shows it.</summary>
 Public Class JobTests

@@ -106,7 +106,7 @@ Module Ui
                 Click(f, If(a = "?", "Cancel", "OK"))
             ElseIf box IsNot Nothing Then
                 Seen.Add(Controls(f).OfType(Of Label).First().Text)
-                If a Is Nothing OrElse a = "?" Then
+                If a = "?" Then
                     Click(f, "Cancel")
                 Else
                     box.Text = a
@@ -127,7 +127,7 @@ Module Ui
 
     ''' <summary>
     ''' Shows a new main form, as the program does, over a new folder of its own whose data\
-    ''' holds the given month files (name yyyyMM, XML), with settings at their defaults.
+    ''' month files hold the given days (see Day), with settings at their defaults.
     ''' </summary>
     Public Function Open(ParamArray days As String()) As Main
         Prepare(days)
