@@ -321,12 +321,15 @@ Drop2:
         If e.KeyCode = Keys.F1 Then e.Handled = True : Me.OnHelpRequested(New HelpEventArgs(MousePosition))
     End Sub
 
-    Private Sub tlv_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles tlv.KeyDown
+    Private Sub Lists_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles tlv.KeyDown, tlvS.KeyDown
         If Not startPath Like "*Debug" Then On Error Resume Next
-        ' Mono runs no shortcut of a closed context menu, so the list runs its menu's shortcuts
-        ' here. On Windows a shortcut is run before KeyDown and never reaches it.
-        For Each tsmi As ToolStripMenuItem In cms.Items.OfType(Of ToolStripMenuItem)()
-            If tsmi.ShortcutKeys = e.KeyData Then e.Handled = True : cms_ItemClicked(cms, New ToolStripItemClickedEventArgs(tsmi))
+        ' Mono runs no shortcut of a closed context menu, so each list runs its menu's shortcuts
+        ' here. On Windows a shortcut is run before KeyDown and never reaches it. cms handles its
+        ' items in ItemClicked, cmsS in each item's Click.
+        For Each tsmi As ToolStripMenuItem In CType(sender, Control).ContextMenuStrip.Items.OfType(Of ToolStripMenuItem)()
+            If tsmi.ShortcutKeys <> e.KeyData Then Continue For
+            e.Handled = True
+            If sender Is tlv Then cms_ItemClicked(cms, New ToolStripItemClickedEventArgs(tsmi)) Else tsmi.PerformClick()
         Next
     End Sub
 

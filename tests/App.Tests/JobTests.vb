@@ -174,6 +174,10 @@ Public Class JobTests
                    Assert.EndsWith(" Minutes, 400 Seconds", lines(1))
                    Assert.StartsWith("Sum: ", lines(1))
                    Assert.EndsWith(" Minutes, 200 Seconds", lines(2))
+                   Dim menuText = Clipboard.GetText()
+                   Clipboard.Clear()
+                   Ui.Raise(m.tlvS, "OnKeyDown", New KeyEventArgs(Keys.Control Or Keys.Alt Or Keys.C)) : Ui.Pump()
+                   Assert.Equal(menuText, Clipboard.GetText())
                End Sub)
     End Sub
 
