@@ -135,7 +135,7 @@ Partial Public Class Main
             End If
         End If
         '--------------------------------------------------------------------------------
-        Clipboard.Clear()
+        If e.ClickedItem.OwnerItem.Name = "tsddbCopy" Then Clipboard.Clear()
         Select Case e.ClickedItem.Name
             ' These indexes follow the column order: 0 work, 2 began, 3 finished, 4 to 10 years
             ' through seconds. Column 1, the status, has no copy item.

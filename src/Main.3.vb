@@ -220,6 +220,7 @@ Partial Public Class Main
                                 End If
                             Next
                         End If
+                        .Dispose()
                     End With
             End Select
         End With

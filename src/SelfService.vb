@@ -217,7 +217,7 @@ L1:
 
                             status = eNode.GetAttribute("status")
                             If inStatus.Length > 0 AndAlso Not inStatus.Contains(status) Then Continue For
-                            If name.Length > 0 AndAlso eNode.GetAttribute("name").ToLower Like "*" & name.ToLower & "*" = False Then Continue For
+                            If name.Length > 0 AndAlso eNode.GetAttribute("name").ToLower.Contains(name.ToLower) = False Then Continue For
 
                             status = IIf(status = "S", "Started", IIf(status = "F", "Finished", "Paused")).ToString
                             tlvi = (Main.tlv.Items.Add(eNode.GetAttribute("name")))
