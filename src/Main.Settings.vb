@@ -15,7 +15,7 @@ Partial Public Class Main
     Private Sub LoadSettings()
         ' When the start path ends in "Debug", errors are raised. Otherwise each failing statement
         ' is skipped and the rest still run.
-        If Not LikeString(Declarer.startPath, "*Debug") Then On Error Resume Next
+        If Not startPath Like "*Debug" Then On Error Resume Next
 
         ' Zero counts as unset, so a stored 0 never survives a load. A saved years value of 0
         ' comes back as 3.
@@ -147,7 +147,7 @@ Partial Public Class Main
     ''' One handler for every option control. The sender's Name picks the setting to store.
     ''' </summary>
     Private Sub Options_ValueChanged(sender As Object, e As EventArgs) Handles bFinished.Click, bPaused.Click, bStarted.Click, nudSize.ValueChanged, cbFontName.SelectedIndexChanged, nudMi.ValueChanged, nudH.ValueChanged, nudD.ValueChanged, nudW.ValueChanged, nudM.ValueChanged, nudY.ValueChanged, nudRef.ValueChanged
-        If Not LikeString(Declarer.startPath, "*Debug") Then On Error Resume Next
+        If Not startPath Like "*Debug" Then On Error Resume Next
 
         ' Stops the handler from writing settings while _loading is set.
         If _loading Then Exit Sub
@@ -237,7 +237,7 @@ Partial Public Class Main
     End Sub
 
     Private Sub ts_ItemClicked(ByVal sender As Object, ByVal e As ToolStripItemClickedEventArgs) Handles ts.ItemClicked
-        If Not LikeString(Declarer.startPath, "*Debug") Then On Error Resume Next
+        If Not startPath Like "*Debug" Then On Error Resume Next
 
         ' Passes the clicked item on with no other handling.
         ToolbarClicked(e.ClickedItem)

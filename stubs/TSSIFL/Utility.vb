@@ -12,16 +12,3 @@ Namespace TSSIFL.Utility
     End Module
 
 End Namespace
-
-Namespace TSSIFL
-
-    Public Module Pattern
-        ''' <summary>
-        ''' VB's Like: True when source matches pattern.
-        ''' </summary>
-        Public Function LikeString(source As String, pattern As String) As Boolean
-            Return source Like pattern
-        End Function
-    End Module
-
-End Namespace
