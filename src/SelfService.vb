@@ -279,35 +279,31 @@ L1:
         End If
         Dim status As String = ""
 
-        Dim MainPanel = Main
-
-        If Not (MainPanel.cbFinished.Checked Or MainPanel.cbStarted.Checked Or MainPanel.cbPaused.Checked) Then
+        If Not (Main.cbFinished.Checked Or Main.cbStarted.Checked Or Main.cbPaused.Checked) Then
             MsgBox("Please specify work status(es) to filter.", MsgBoxStyle.Information)
-            MainPanel.cbStarted.Checked = True
+            Main.cbStarted.Checked = True
             Exit Sub
         End If
 
-        If MainPanel.cbStarted.Checked Then
+        If Main.cbStarted.Checked Then
             status = status & "S|"
         End If
 
-        If MainPanel.cbPaused.Checked Then
+        If Main.cbPaused.Checked Then
             status = status & "P|"
         End If
 
-        If MainPanel.cbFinished.Checked Then
+        If Main.cbFinished.Checked Then
             status = status & "F"
         End If
 
-        If MainPanel.rbWeek.Checked Then
-            LoadWorks(Now.AddDays(-6), Now, status, MainPanel.tbName.Text.Trim)
-        ElseIf MainPanel.rbYesAndToday.Checked Then
-            LoadWorks(Now.AddDays(-1), Now, status, MainPanel.tbName.Text.Trim)
+        If Main.rbWeek.Checked Then
+            LoadWorks(Now.AddDays(-6), Now, status, Main.tbName.Text.Trim)
+        ElseIf Main.rbYesAndToday.Checked Then
+            LoadWorks(Now.AddDays(-1), Now, status, Main.tbName.Text.Trim)
         Else
-            LoadWorks(MainPanel.dtpFrom.Value, MainPanel.dtpTo.Value, status, MainPanel.tbName.Text.Trim)
+            LoadWorks(Main.dtpFrom.Value, Main.dtpTo.Value, status, Main.tbName.Text.Trim)
         End If
-
-        MainPanel = Nothing
 
     End Sub
 
@@ -377,9 +373,7 @@ L1:
             On Error Resume Next
         End If
 
-        Dim MainPanel = Main
-
-        With MainPanel
+        With Main
 
             Dim allWorks As Integer
             Dim finished As Integer
