@@ -3,15 +3,15 @@ Imports System.Net
 
 Module SelfService
     Public Sub CheckLatestVer(Optional silent As Boolean = False)
-        Dim order As String = String.Empty
-        Dim obj As New WebClient
+        Dim latestVer As String = String.Empty
+        Dim client As New WebClient
         Dim UNABLE As String = "Cannot connect to MIBEVIK server to check the new version, please check the Internet connection and try again." & vbCrLf & vbCrLf & _
             "Please note that if you get the Internet connection through a proxy server, you must set the proxy in Microsoft Internet Explorer."
 
         Try
-            order = obj.DownloadString("http://vendor.example/v/xxwtt.txt")
-            If order.Length > 2 And order.Length < 10 Then
-                If order <> "3.1" Then
+            latestVer = client.DownloadString("http://vendor.example/v/xxwtt.txt")
+            If latestVer.Length > 2 And latestVer.Length < 10 Then
+                If latestVer <> "3.1" Then
                     If MsgBox("New version found, please click <OK> to exit SytaVex Work Time Tracker, " & _
                               "view the update and download the latest version, to abandon upgrading, please click <Cancel>.", _
                               MsgBoxStyle.OkCancel Or MsgBoxStyle.Question Or MsgBoxStyle.MsgBoxSetForeground) = MsgBoxResult.Ok Then
