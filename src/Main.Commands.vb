@@ -30,14 +30,14 @@ Partial Public Class Main
 
             Select Case tsi.Name
                 Case "tsbNew", "tsmiNew"
-Drop1:
+AskName:
                     wName = InputBox("Please input the name of your new work, then press <Enter> to count time instantly:", ).Trim
                     ' An empty or cancelled InputBox gives an empty string, so no work is created.
                     If wName.Length < 1 Then Exit Sub
 
                     ' Names go inside a double-quoted XPath literal, so a quote in the name would
                     ' break the duplicate lookup.
-                    If wName.Contains("""") Then MsgBox("[Work Name] cannot contain quotes (""), please input another name.", MsgBoxStyle.Information) : GoTo Drop1
+                    If wName.Contains("""") Then MsgBox("[Work Name] cannot contain quotes (""), please input another name.", MsgBoxStyle.Information) : GoTo AskName
 
                     ' There is one file per month, named yyyyMM.xml under data, so works always go
                     ' into the current month's file.
@@ -69,7 +69,7 @@ Drop1:
                             eElement = eBox(wID)
                         Else
                             MsgBox("'" & wName & "' already exists, please input another.", MsgBoxStyle.Information)
-                            GoTo Drop1
+                            GoTo AskName
                         End If
                     End If
 
@@ -120,15 +120,15 @@ Drop1:
                     tlv.Focus()
                 Case "tsbRename", "tsmiRename"
                     newItem = tlv.SelectedItems(0)
-Drop2:
+AskNewName:
                     wName = InputBox("Please input the new name for  '" & newItem.Text & "', then press <Enter> to rename it:", "", newItem.Text).Trim
                     ' An unchanged name counts as a cancel.
                     If wName.Length < 1 Or wName = newItem.Text Then Exit Sub
 
-                    If wName.Contains("""") Then MsgBox("[Work Name] cannot contain quotes (""), please input another name.", MsgBoxStyle.Information) : GoTo Drop2
+                    If wName.Contains("""") Then MsgBox("[Work Name] cannot contain quotes (""), please input another name.", MsgBoxStyle.Information) : GoTo AskNewName
                     ' Records are found by began time and current name, so the file must be
                     ' renamed while newItem.Text still holds the old name.
-                    If SelfService.CheckWorkExists(newItem.SubItems(2).Tag, wName) Then MsgBox("'" + wName + "' already exists, please input another.", MsgBoxStyle.Information) : GoTo Drop2
+                    If SelfService.CheckWorkExists(newItem.SubItems(2).Tag, wName) Then MsgBox("'" + wName + "' already exists, please input another.", MsgBoxStyle.Information) : GoTo AskNewName
 
                     ' Rename it in XML file
                     SelfService.ChangeAttribute(newItem.SubItems(2).Tag, newItem.Text, "name", wName)

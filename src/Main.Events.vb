@@ -23,9 +23,9 @@ Partial Public Class Main
         If Not startPath Like "*Debug" Then On Error Resume Next
         '--------------------------------------------------------------------------------
         Dim ifc As New InstalledFontCollection
-        Dim FontName As FontFamily
-        For Each FontName In ifc.Families
-            cbFontName.Items.Add(FontName.Name)
+        Dim family As FontFamily
+        For Each family In ifc.Families
+            cbFontName.Items.Add(family.Name)
         Next
         '--------------------------------------------------------------------------------
         DisplayLicense(Me)
