@@ -220,7 +220,7 @@ L1:
                             If name.Length > 0 AndAlso eNode.GetAttribute("name").ToLower.Contains(name.ToLower) = False Then Continue For
 
                             status = IIf(status = "S", "Started", IIf(status = "F", "Finished", "Paused")).ToString
-                            tlvi = (Main.tlv.Items.Add(eNode.GetAttribute("name")))
+                            tlvi = Main.tlv.Items.Add(eNode.GetAttribute("name"))
                             With tlvi
                                 .SubItems.Add(status)
                                 .SubItems(1).Tag = eNode.GetAttribute("last-paused")
