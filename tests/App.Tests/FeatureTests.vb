@@ -1,10 +1,10 @@
 Imports System.IO
 
-''' <summary>One test a job of ../shared/JOBS.md, through the main form as the program shows it.</summary>
-Public Class JobTests
+''' <summary>One test a feature, through the main form as the program shows it.</summary>
+Public Class FeatureTests
 
     <Fact>
-    Public Sub Job01_StartMakesSampleDataAndStartsTheTrial()
+    Public Sub StartMakesSampleDataAndStartsTheTrial()
         Dim dir = Path.Combine(Path.GetTempPath(), "wtt-start-" & Guid.NewGuid().ToString("N"))
         Directory.CreateDirectory(dir)
         For Each f In Directory.GetFiles(AppDomain.CurrentDomain.BaseDirectory).Where(Function(n) n.EndsWith("App.exe") OrElse n.EndsWith("TSSIFL.dll") OrElse Path.GetFileName(n).StartsWith("System."))
@@ -35,7 +35,7 @@ Public Class JobTests
     End Sub
 
     <Fact>
-    Public Sub Job02_MainWindowListsYesterdayAndToday()
+    Public Sub MainWindowListsYesterdayAndToday()
         Ui.Run(Sub()
                    Dim began = Now.AddMinutes(-90)
                    Dim yesterday = Now.AddDays(-1)
@@ -58,7 +58,7 @@ Public Class JobTests
     End Sub
 
     <Fact>
-    Public Sub Job03_NewWorkFromToolbarMenuKeyAndDoubleClick()
+    Public Sub NewWorkFromToolbarMenuKeyAndDoubleClick()
         Ui.Run(Sub()
                    Dim m = Ui.Open()
                    Ui.Answer("Review") : Ui.Click(m.tsbNew) : Ui.Pump()
@@ -76,7 +76,7 @@ Public Class JobTests
     End Sub
 
     <Fact>
-    Public Sub Job04_RenameWorkFromToolbarKeyAndDoubleClick()
+    Public Sub RenameWorkFromToolbarKeyAndDoubleClick()
         Ui.Run(Sub()
                    Dim began = Now.AddMinutes(-5)
                    Dim m = Ui.Open(Ui.Day(began, Ui.W("Draft", "S", began)))
@@ -92,7 +92,7 @@ Public Class JobTests
     End Sub
 
     <Fact>
-    Public Sub Job05_DeleteSelectedWorksAfterYes()
+    Public Sub DeleteSelectedWorksAfterYes()
         Ui.Run(Sub()
                    Dim began = Now.AddMinutes(-5)
                    Dim m = Ui.Open(Ui.Day(began, Ui.W("A", "S", began), Ui.W("B", "S", began), Ui.W("C", "S", began)))
@@ -108,7 +108,7 @@ Public Class JobTests
     End Sub
 
     <Fact>
-    Public Sub Job06_PauseStartedWork()
+    Public Sub PauseStartedWork()
         Ui.Run(Sub()
                    Dim began = Now.AddMinutes(-5)
                    Dim m = Ui.Open(Ui.Day(began, Ui.W("A", "S", began)))
@@ -122,7 +122,7 @@ Public Class JobTests
     End Sub
 
     <Fact>
-    Public Sub Job07_ContinuePausedWorkAddsUpPausedTime()
+    Public Sub ContinuePausedWorkAddsUpPausedTime()
         Ui.Run(Sub()
                    Dim began = Now.AddMinutes(-30)
                    Dim m = Ui.Open(Ui.Day(began, Ui.W("A", "P", began, "-", 120, Ui.Stamp(Now.AddSeconds(-60)))))
@@ -137,7 +137,7 @@ Public Class JobTests
     End Sub
 
     <Fact>
-    Public Sub Job08_StopStartedWorkSetsFinishTime()
+    Public Sub StopStartedWorkSetsFinishTime()
         Ui.Run(Sub()
                    Dim began = Now.AddMinutes(-5)
                    Dim m = Ui.Open(Ui.Day(began, Ui.W("A", "S", began)))
@@ -151,7 +151,7 @@ Public Class JobTests
     End Sub
 
     <Fact>
-    Public Sub Job09_CopyOneValueFromToolbarAndContextMenu()
+    Public Sub CopyOneValueFromToolbarAndContextMenu()
         Ui.Run(Sub()
                    Dim began = Now.AddSeconds(-3600)
                    Dim m = Ui.Open(Ui.Day(began, Ui.W("Draft", "F", began, Ui.Stamp(began.AddSeconds(1234)))))
@@ -164,7 +164,7 @@ Public Class JobTests
     End Sub
 
     <Fact>
-    Public Sub Job10_CopyStatistics()
+    Public Sub CopyStatistics()
         Ui.Run(Sub()
                    Dim began = Now.AddSeconds(-3600)
                    Dim m = Ui.Open(Ui.Day(began, Ui.W("A", "F", began, Ui.Stamp(began.AddSeconds(100))), Ui.W("B", "F", began, Ui.Stamp(began.AddSeconds(300)))))
@@ -182,7 +182,7 @@ Public Class JobTests
     End Sub
 
     <Fact>
-    Public Sub Job11_BackUpAndRestoreData()
+    Public Sub BackUpAndRestoreData()
         Ui.Run(Sub()
                    Dim began = Now.AddMinutes(-5)
                    Dim m = Ui.Open(Ui.Day(began, Ui.W("Draft", "S", began)))
@@ -204,7 +204,7 @@ Public Class JobTests
     End Sub
 
     <Fact>
-    Public Sub Job12_FilterByStatusRangeAndName()
+    Public Sub FilterByStatusRangeAndName()
         Ui.Run(Sub()
                    Dim began = Now.AddMinutes(-5)
                    Dim old = Now.AddDays(-5)
@@ -228,7 +228,7 @@ Public Class JobTests
     End Sub
 
     <Fact>
-    Public Sub Job13_SortByColumnInTurn()
+    Public Sub SortByColumnInTurn()
         Ui.Run(Sub()
                    Dim began = Now.AddHours(-2)
                    Dim m = Ui.Open(Ui.Day(began, Ui.W("A", "F", began, Ui.Stamp(began.AddSeconds(100))),
@@ -242,7 +242,7 @@ Public Class JobTests
     End Sub
 
     <Fact>
-    Public Sub Job14_StartedWorksCountLive()
+    Public Sub StartedWorksCountLive()
         Ui.Run(Sub()
                    Dim began = Now.AddSeconds(-10)
                    Dim m = Ui.Open(Ui.Day(began, Ui.W("A", "S", began)))
@@ -257,7 +257,7 @@ Public Class JobTests
     End Sub
 
     <Fact>
-    Public Sub Job15_OptionsAreAppliedAndKept()
+    Public Sub OptionsAreAppliedAndKept()
         Ui.Run(Sub()
                    Dim began = Now.AddHours(-2)
                    Dim m = Ui.Open(Ui.Day(began, Ui.W("A", "P", began, "-", 0, Ui.Stamp(began.AddSeconds(3600)))))
@@ -282,7 +282,7 @@ Public Class JobTests
     End Sub
 
     <Fact>
-    Public Sub Job16_LayoutIsKeptForTheNextStart()
+    Public Sub LayoutIsKeptForTheNextStart()
         Ui.Run(Sub()
                    Dim m = Ui.Open()
                    m.tlv.Columns("chWork").Width = 250
@@ -298,7 +298,7 @@ Public Class JobTests
     End Sub
 
     <Fact>
-    Public Sub Job17_MinimiseHidesAndTheIconShowsResizeLaysOut()
+    Public Sub MinimiseHidesAndTheIconShowsResizeLaysOut()
         Ui.Run(Sub()
                    Dim m = Ui.Open()
                    ' Xvfb has no window manager to minimise the window: Mono is told that it was
@@ -321,7 +321,7 @@ Public Class JobTests
     End Sub
 
     <Fact>
-    Public Sub Job18_WebPagesOpenThroughExplorer()
+    Public Sub WebPagesOpenThroughExplorer()
         Ui.Run(Sub()
                    Dim m = Ui.Open()
                    Ui.RecordExplorer()
@@ -344,7 +344,7 @@ Public Class JobTests
     End Sub
 
     <Fact>
-    Public Sub Job19_CheckLatestVersionFindsNoNewVersion()
+    Public Sub CheckLatestVersionFindsNoNewVersion()
         Ui.Run(Sub()
                    Dim m = Ui.Open()
                    Using server As New UpdateServer("3.1")
@@ -358,7 +358,7 @@ Public Class JobTests
     End Sub
 
     <Fact>
-    Public Sub Job20_AboutShowsTheLicenceType()
+    Public Sub AboutShowsTheLicenceType()
         Ui.Run(Sub()
                    Dim m = Ui.Open()
                    Ui.Click(m.tsmiAbout) : Ui.Pump()
@@ -367,7 +367,7 @@ Public Class JobTests
     End Sub
 
     <Fact>
-    Public Sub Job21_WrongKeyIsRefusedAndTheExpiredTrialStopsCounting()
+    Public Sub WrongKeyIsRefusedAndTheExpiredTrialStopsCounting()
         Ui.Run(Sub()
                    Dim m = Ui.Open()
                    Ui.Answer("XWTT-0000-0000-0000", "OK", "")
