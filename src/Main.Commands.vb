@@ -16,7 +16,7 @@ Partial Public Class Main
         Dim dataTime As String = String.Empty
         Dim eElement As XmlElement
         Dim eBox As XmlNode
-        Dim newItem, item As ListViewItem
+        Dim workItem, item As ListViewItem
         Dim selectedSomthing As Boolean
 
         ' These commands work without any listed works: new, copy, backup/restore, help and
@@ -90,106 +90,106 @@ AskName:
                     ' are already stored.
                     xd.Save(ef)
 
-                    newItem = tlv.Items.Add(wName)
-                    newItem.SubItems.Add("Started")
+                    workItem = tlv.Items.Add(wName)
+                    workItem.SubItems.Add("Started")
                     ' Column 1's Tag holds the time the current pause began, or "-" while the work
                     ' is not paused.
-                    newItem.SubItems(1).Tag = "-"
-                    newItem.SubItems.Add(Format(CType(dataTime, Date), "yyyy-MM-dd HH:mm:ss (ddd)"))
+                    workItem.SubItems(1).Tag = "-"
+                    workItem.SubItems.Add(Format(CType(dataTime, Date), "yyyy-MM-dd HH:mm:ss (ddd)"))
                     ' Column 2's Tag keeps the raw began timestamp. SelfService calls use it
                     ' together with the name to find the record.
-                    newItem.SubItems(2).Tag = dataTime
-                    newItem.SubItems.Add("-")
+                    workItem.SubItems(2).Tag = dataTime
+                    workItem.SubItems.Add("-")
                     ' The item's Tag mirrors the paused attribute: total paused seconds.
-                    newItem.Tag = "0"
+                    workItem.Tag = "0"
                     ' These seven blank columns are years through seconds, matching the chYears to
                     ' chSeconds columns.
-                    newItem.SubItems.Add("")
-                    newItem.SubItems.Add("")
-                    newItem.SubItems.Add("")
-                    newItem.SubItems.Add("")
-                    newItem.SubItems.Add("")
-                    newItem.SubItems.Add("")
-                    newItem.SubItems.Add("")
+                    workItem.SubItems.Add("")
+                    workItem.SubItems.Add("")
+                    workItem.SubItems.Add("")
+                    workItem.SubItems.Add("")
+                    workItem.SubItems.Add("")
+                    workItem.SubItems.Add("")
+                    workItem.SubItems.Add("")
 
                     ' Only the new work stays selected, so the next command acts on it alone.
                     For Each item In tlv.SelectedItems
                         item.Selected = False
                     Next
-                    newItem.Selected = True
+                    workItem.Selected = True
                     tlv.Focus()
                 Case "tsbRename", "tsmiRename"
-                    newItem = tlv.SelectedItems(0)
+                    workItem = tlv.SelectedItems(0)
 AskNewName:
-                    wName = InputBox("Please input the new name for  '" & newItem.Text & "', then press <Enter> to rename it:", "", newItem.Text).Trim
+                    wName = InputBox("Please input the new name for  '" & workItem.Text & "', then press <Enter> to rename it:", "", workItem.Text).Trim
                     ' An unchanged name counts as a cancel.
-                    If wName.Length < 1 Or wName = newItem.Text Then Exit Sub
+                    If wName.Length < 1 Or wName = workItem.Text Then Exit Sub
 
                     If wName.Contains("""") Then MsgBox("[Work Name] cannot contain quotes (""), please input another name.", MsgBoxStyle.Information) : GoTo AskNewName
                     ' Records are found by began time and current name, so the file must be
-                    ' renamed while newItem.Text still holds the old name.
-                    If SelfService.CheckWorkExists(newItem.SubItems(2).Tag, wName) Then MsgBox("'" + wName + "' already exists, please input another.", MsgBoxStyle.Information) : GoTo AskNewName
+                    ' renamed while workItem.Text still holds the old name.
+                    If SelfService.CheckWorkExists(workItem.SubItems(2).Tag, wName) Then MsgBox("'" + wName + "' already exists, please input another.", MsgBoxStyle.Information) : GoTo AskNewName
 
                     ' Rename it in XML file
-                    SelfService.ChangeAttribute(newItem.SubItems(2).Tag, newItem.Text, "name", wName)
+                    SelfService.ChangeAttribute(workItem.SubItems(2).Tag, workItem.Text, "name", wName)
                     ' Rename it in LIST control
-                    newItem.Text = wName
+                    workItem.Text = wName
                 Case "tsbDel", "tsmiDel"
                     If MsgBox("The deleted work(s) can not be recovered, are you sure?", MsgBoxStyle.YesNoCancel + MsgBoxStyle.Question) <> MsgBoxResult.Yes Then Exit Sub
 
-                    For Each newItem In tlv.SelectedItems
-                        SelfService.DeleteWork(newItem.SubItems(2).Tag, newItem.Text)
+                    For Each workItem In tlv.SelectedItems
+                        SelfService.DeleteWork(workItem.SubItems(2).Tag, workItem.Text)
                         ' Delete it in LIST control
-                        newItem.Remove()
+                        workItem.Remove()
                     Next
                 Case "tsbPause", "tsmiPause"
                     selectedSomthing = False
-                    For Each newItem In tlv.SelectedItems
+                    For Each workItem In tlv.SelectedItems
                         ' Paused and finished works are skipped. The message below appears only if
                         ' nothing was paused.
-                        If newItem.SubItems(1).Text = "Started" Then
-                            newItem.SubItems(1).Text = "Paused"
-                            newItem.SubItems(1).Tag = Format(Now, "yyyy-MM-dd HH:mm:ss")
-                            newItem.ForeColor = Color.FromArgb(My.Settings.paused)
-                            SelfService.ChangeAttribute(newItem.SubItems(2).Tag, newItem.Text, "status", "P")
+                        If workItem.SubItems(1).Text = "Started" Then
+                            workItem.SubItems(1).Text = "Paused"
+                            workItem.SubItems(1).Tag = Format(Now, "yyyy-MM-dd HH:mm:ss")
+                            workItem.ForeColor = Color.FromArgb(My.Settings.paused)
+                            SelfService.ChangeAttribute(workItem.SubItems(2).Tag, workItem.Text, "status", "P")
                             ' The pause start is stored in the file too, not only in the list.
-                            SelfService.ChangeAttribute(newItem.SubItems(2).Tag, newItem.Text, "last-paused", newItem.SubItems(1).Tag.ToString)
+                            SelfService.ChangeAttribute(workItem.SubItems(2).Tag, workItem.Text, "last-paused", workItem.SubItems(1).Tag.ToString)
                             selectedSomthing = True
                         End If
                     Next
                     If Not selectedSomthing Then MsgBox("Only the ""Started"" works can be paused.", MsgBoxStyle.Information) : Exit Sub
                 Case "tsbContinue", "tsmiContinue"
                     selectedSomthing = False
-                    For Each newItem In tlv.SelectedItems
-                        If newItem.SubItems(1).Text = "Paused" Then
-                            newItem.SubItems(1).Text = "Started"
+                    For Each workItem In tlv.SelectedItems
+                        If workItem.SubItems(1).Text = "Paused" Then
+                            workItem.SubItems(1).Text = "Started"
                             ' Adds the length of this pause to the running total, e.g. Tag 120 and
                             ' a 45 s pause give 165. Math.Abs keeps the total from shrinking if
                             ' the clock went backwards.
-                            newItem.Tag = CType(newItem.Tag, Long) + Math.Abs(DateDiff(DateInterval.Second, CType(newItem.SubItems(1).Tag, Date), Now))
-                            newItem.SubItems(1).Tag = "-"
-                            newItem.ForeColor = Color.FromArgb(My.Settings.started)
-                            SelfService.ChangeAttribute(newItem.SubItems(2).Tag, newItem.Text, "status", "S")
-                            SelfService.ChangeAttribute(newItem.SubItems(2).Tag, newItem.Text, "paused", newItem.Tag.ToString)
-                            SelfService.ChangeAttribute(newItem.SubItems(2).Tag, newItem.Text, "last-paused", "-")
+                            workItem.Tag = CType(workItem.Tag, Long) + Math.Abs(DateDiff(DateInterval.Second, CType(workItem.SubItems(1).Tag, Date), Now))
+                            workItem.SubItems(1).Tag = "-"
+                            workItem.ForeColor = Color.FromArgb(My.Settings.started)
+                            SelfService.ChangeAttribute(workItem.SubItems(2).Tag, workItem.Text, "status", "S")
+                            SelfService.ChangeAttribute(workItem.SubItems(2).Tag, workItem.Text, "paused", workItem.Tag.ToString)
+                            SelfService.ChangeAttribute(workItem.SubItems(2).Tag, workItem.Text, "last-paused", "-")
                             selectedSomthing = True
                         End If
                     Next
                     If Not selectedSomthing Then MsgBox("Only the ""Paused"" works can be continued.", MsgBoxStyle.Information) : Exit Sub
                 Case "tsbStop", "tsmiStop"
                     selectedSomthing = False
-                    For Each newItem In tlv.SelectedItems
+                    For Each workItem In tlv.SelectedItems
                         ' Only started works can be stopped. A paused work must be continued
                         ' first.
-                        If newItem.SubItems(1).Text = "Started" Then
-                            newItem.SubItems(1).Text = "Finished"
-                            newItem.SubItems(3).Text = Format(Now, "yyyy-MM-dd HH:mm:ss (ddd)")
+                        If workItem.SubItems(1).Text = "Started" Then
+                            workItem.SubItems(1).Text = "Finished"
+                            workItem.SubItems(3).Text = Format(Now, "yyyy-MM-dd HH:mm:ss (ddd)")
                             ' The Tag keeps the raw timestamp written to ended. The Text adds the
                             ' weekday for display.
-                            newItem.SubItems(3).Tag = Format(Now, "yyyy-MM-dd HH:mm:ss")
-                            newItem.ForeColor = Color.FromArgb(My.Settings.finished)
-                            SelfService.ChangeAttribute(newItem.SubItems(2).Tag, newItem.Text, "status", "F")
-                            SelfService.ChangeAttribute(newItem.SubItems(2).Tag, newItem.Text, "ended", newItem.SubItems(3).Tag.ToString)
+                            workItem.SubItems(3).Tag = Format(Now, "yyyy-MM-dd HH:mm:ss")
+                            workItem.ForeColor = Color.FromArgb(My.Settings.finished)
+                            SelfService.ChangeAttribute(workItem.SubItems(2).Tag, workItem.Text, "status", "F")
+                            SelfService.ChangeAttribute(workItem.SubItems(2).Tag, workItem.Text, "ended", workItem.SubItems(3).Tag.ToString)
                             selectedSomthing = True
                         End If
                     Next
