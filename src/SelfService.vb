@@ -181,7 +181,7 @@ L1:
         Dim endDay As Integer = 0
         Dim eNode As Xml.XmlElement
         Dim tlvi As ListViewItem
-        Dim e As Xml.XmlNode
+        Dim eDay As Xml.XmlNode
         Dim dt As Date
         Dim status As String = String.Empty
 
@@ -210,10 +210,10 @@ L1:
                         Exit Sub
                     End If
 
-                    e = doc.SelectSingleNode("/EWTC_DATA/D" & i)
+                    eDay = doc.SelectSingleNode("/EWTC_DATA/D" & i)
 
-                    If Not e Is Nothing Then
-                        For Each eNode In e.ChildNodes
+                    If Not eDay Is Nothing Then
+                        For Each eNode In eDay.ChildNodes
 
                             status = eNode.GetAttribute("status")
                             If inStatus.Length > 0 AndAlso Not inStatus.Contains(status) Then Continue For
@@ -316,13 +316,13 @@ L1:
 
     Public Sub DeleteWork(dat As Date, name As String)
         Dim doc As New Xml.XmlDocument
-        Dim y As Xml.XmlNode
+        Dim eNode As Xml.XmlNode
 
         Try
             doc.Load(startPath & "\data\" & Format(dat, "yyyyMM") & ".xml")
 
-            y = doc.SelectSingleNode("/EWTC_DATA/D" & dat.Day & "/*[@name = " & XPathLiteral(name) & "]")
-            doc("EWTC_DATA")("D" & dat.Day).RemoveChild(y)
+            eNode = doc.SelectSingleNode("/EWTC_DATA/D" & dat.Day & "/*[@name = " & XPathLiteral(name) & "]")
+            doc("EWTC_DATA")("D" & dat.Day).RemoveChild(eNode)
 
             doc.Save(startPath & "\data\" & Format(dat, "yyyyMM") & ".xml")
 
