@@ -1,5 +1,5 @@
-' Stand-in for the string helpers of the maker's TSSIFL library, which no registry serves: only
-' the members that the program calls.
+' Stand-in for the string helper of the maker's TSSIFL library, which no registry serves: only
+' the member that the program calls.
 Namespace TSSIFL.Utility
 
     Public Module General
